@@ -99,9 +99,9 @@ Public Class Main_Window
             Dim objReader As New System.IO.StreamReader(filename_FMGSini)
             Do
                 line = objReader.ReadLine()
-                ' The Nothing returned at end of file is added too. In VB, Nothing compares equal
-                ' to "", so empty lines skip the checks below.
-                FMGSini_List.Add(line)
+                ' The Nothing returned at end of file is not kept, so writeFMGSini adds no line.
+                ' In VB, Nothing compares equal to "", so empty lines skip the checks below.
+                If line IsNot Nothing Then FMGSini_List.Add(line)
                 If line <> Nothing Then
 
                     ' The checkbox is disabled in the designer, so only this file decides
@@ -202,15 +202,15 @@ Public Class Main_Window
         Dim line As String
         Dim coRteCount As Integer = 0
         Dim objReader As StreamReader
-        availibleRoutes_ListBox.Items.Clear()
         Dim corte As String = ""
 
         ' OpenFile calls readfile itself when a file is picked. After it returns, the rest of this
-        ' method reads the file once more.
+        ' method reads the file once more, into the list cleared below.
         If Not My.Computer.FileSystem.FileExists(filename) Then
             MsgBox("CoRte.txt not found in " & filename)
             OpenFile()
         End If
+        availibleRoutes_ListBox.Items.Clear()
 
         filename_Label.Text = filename
 
@@ -816,7 +816,7 @@ Public Class Main_Window
         End If
 
         ' As in writeFMGSini, the copy comes before the writer truncates the file.
-        FileCopy(filename, dirname2 & "\" & today & "_corte.txt.")
+        FileCopy(filename, dirname2 & "\" & today & "_corte.txt")
 
         Dim objWriter As New System.IO.StreamWriter(filename)
 
