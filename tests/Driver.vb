@@ -12,7 +12,7 @@ Public Class Driver
     ''' <summary>Each message box shown, as "caption|text".</summary>
     Public ReadOnly Messages As New List(Of String)
     Public OpenPath As String
-    Private replies As New Queue(Of DialogResult)
+    Private replies As Queue(Of DialogResult)
     Private ReadOnly answered As New HashSet(Of Form)
     Private WithEvents answerTimer As New Timer With {.Interval = 30}
 

@@ -26,6 +26,14 @@ Public Class MainWindowTests
         Return w.jumpRoute_ComboBox.Items.Cast(Of String).ToArray()
     End Function
 
+    ''' <summary>Writes another corte.txt beside the program's folder, for the Open File dialog.</summary>
+    Shared Function OtherCorte(text As String) As String
+        Dim other As String = Path.Combine(Path.GetDirectoryName(Driver.Folder), "other", "corte.txt")
+        Directory.CreateDirectory(Path.GetDirectoryName(other))
+        File.WriteAllText(other, text)
+        Return other
+    End Function
+
     ''' <summary>New Route, with valid fields but for the ones the caller then changes.</summary>
     Shared Sub FillNewRoute(d As Driver)
         d.Click(d.Window.newRoute_Button)
@@ -65,9 +73,7 @@ Public Class MainWindowTests
 
     <Fact>
     Sub ReadFile_NoCorteAsksForOne_LinesBeforeHeaderAndBlankLines()
-        Dim other As String = Path.Combine(Path.GetTempPath(), "corte-other", "corte.txt")
-        Directory.CreateDirectory(Path.GetDirectoryName(other))
-        File.WriteAllText(other, "ArptDep=EDDF" & NL & Sample.Replace(NL & NL, NL & NL & NL & NL))
+        Dim other As String = OtherCorte("ArptDep=EDDF" & NL & Sample.Replace(NL & NL, NL & NL & NL & NL))
         Using d As New Driver(Ini1, Nothing, other)
             Assert.Contains("|CoRte.txt not found in ", Assert.Single(d.Messages))
             Assert.Equal({"ArptDep=EDDF " & Route1 & " ", Route2 & " "}, Routes(d.Window))
@@ -275,9 +281,7 @@ Public Class MainWindowTests
     <Fact>
     Sub OpenFile_LoadsTheChosenFile()
         Using d As New Driver(Ini1, Sample)
-            Dim other As String = Path.Combine(Driver.Folder, "other", "corte.txt")
-            Directory.CreateDirectory(Path.GetDirectoryName(other))
-            File.WriteAllText(other, CorteText(Route2))
+            Dim other As String = OtherCorte(CorteText(Route2))
             d.OpenPath = other
             d.Click(d.Window.ToolStripMenuItem1)
             Assert.Equal({Route2 & " "}, Routes(d.Window))
