@@ -47,9 +47,9 @@ Public Class Main_Window
 
     Private Sub writeFMGSini(setTo As String)
 
-        ' Fields are not zero-padded, and Weekday is the day of the week (1 = Sunday), not the day
-        ' of the month. Example: month 2, weekday 3, 09:05:07 appends "23957" to the year.
-        Dim today As String = Year(Now) & Month(Now) & Weekday(Now, FirstDayOfWeek.Sunday) & Hour(Now) & Minute(Now) & Second(Now)
+        ' Date and time, zero-padded, so that each second has a backup name of its own.
+        ' Example: 2026-02-03 09:05:07 gives "20260203090507".
+        Dim today As String = Format(Now, "yyyyMMddHHmmss")
 
         Dim dirname2 As String = filepath & "CoRte_Backup"
 
@@ -231,13 +231,14 @@ Public Class Main_Window
                 End If
             Loop Until line Is Nothing
             objReader.Close()
-            ' The last route has no header after it, so it is added once the loop ends.
-            availibleRoutes_ListBox.Items.Add(corte)
 
         Catch E As Exception
             ' Let the user know what went wrong.
             MsgBox(E.ToString())
         End Try
+        ' The last route has no header after it, so it is added once the loop ends. If the file
+        ' could not be read, this is the one empty route that the list always holds.
+        availibleRoutes_ListBox.Items.Add(corte)
 
         availibleRoutes_ListBox.SelectedIndex = 0
         showSelectedRoute()
@@ -400,8 +401,8 @@ Public Class Main_Window
     ''' <summary>
     ''' Rewrites the routing text before checking it. It uppercases the text and drops empty, "SID"
     ''' and "STAR" tokens. DCT becomes DIRECT except as the first or last token, and a trailing DCT
-    ''' is removed. "-" is the separator if the text contains one, otherwise space. Errors are
-    ''' appended to StringError, which the caller shows and clears.
+    ''' is removed, as is a separator left at the end. "-" is the separator if the text contains
+    ''' one, otherwise space. Errors are appended to StringError, which the caller shows and clears.
     ''' </summary>
     Private Sub validateInput()
 
@@ -441,7 +442,7 @@ Public Class Main_Window
             End If
         Next counter
 
-        routing_TextBox.Text = RTrim(routing_TextBox.Text)
+        routing_TextBox.Text = RTrim(routing_TextBox.Text).TrimEnd(waypointsplit)
         routing_TextBox.Text = LTrim(routing_TextBox.Text)
 
         ' Route Name Input Issues
@@ -449,7 +450,7 @@ Public Class Main_Window
             CoRteName_TextBox.BackColor = Color.Yellow
             StringError = StringError & "- CoRteName is empty!" & vbNewLine
         Else
-            If allCoRouteNames.Contains("CoRteName=" & CoRteName_TextBox.Text) And newRoute = True Then
+            If allCoRouteNames.Contains("CoRteName=" & UCase(CoRteName_TextBox.Text)) And newRoute = True Then
                 CoRteName_TextBox.BackColor = Color.Yellow
                 StringError = StringError & "- Company Route Name already in use!" & vbNewLine
             Else
@@ -604,7 +605,8 @@ Public Class Main_Window
     ''' 4 are the arrival, and the middle runs from index 5 for Length - 10 characters. Example:
     ''' "EDDF-SULUS-UZ650-VEMUT-LOWW" (27 chars) gives EDDF, Substring(5, 17) = "SULUS-UZ650-VEMUT",
     ''' and LOWW, so the name is "EDDFLOWW01". The input needs at least 10 characters and a
-    ''' one-character separator on each side.
+    ''' one-character separator on each side. Shorter input is left in the fields as it is, and
+    ''' the validation then reports what is missing.
     ''' </summary>
     Private Sub saveQuickRouteToTextBox()
 
@@ -618,15 +620,17 @@ Public Class Main_Window
         newRoute = True
 
         routeLength = routing_TextBox.Text.Length
-        routeToSave(0) = routing_TextBox.Text.Substring(0, 4)
-        routeToSave(1) = routing_TextBox.Text.Substring(5, routeLength - 10)
-        routeToSave(2) = routing_TextBox.Text.Substring(routeLength - 4, 4)
+        If routeLength >= 10 Then
+            routeToSave(0) = routing_TextBox.Text.Substring(0, 4)
+            routeToSave(1) = routing_TextBox.Text.Substring(5, routeLength - 10)
+            routeToSave(2) = routing_TextBox.Text.Substring(routeLength - 4, 4)
 
 
-        CoRteName_TextBox.Text = routeToSave(0) & routeToSave(2) & "01"
-        ArptDep_TextBox.Text = routeToSave(0)
-        ArptArr_TextBox.Text = routeToSave(2)
-        routing_TextBox.Text = routeToSave(1)
+            CoRteName_TextBox.Text = routeToSave(0) & routeToSave(2) & "01"
+            ArptDep_TextBox.Text = routeToSave(0)
+            ArptArr_TextBox.Text = routeToSave(2)
+            routing_TextBox.Text = routeToSave(1)
+        End If
 
         QuickRouteHide(False)
         hideFullroute(True)
@@ -808,15 +812,16 @@ Public Class Main_Window
 
     Private Sub saveFile()
 
-        Dim today As String = Year(Now) & Month(Now) & Weekday(Now, FirstDayOfWeek.Sunday) & Hour(Now) & Minute(Now) & Second(Now)
+        Dim today As String = Format(Now, "yyyyMMddHHmmss")
         Dim dirname2 As String = filepath & "CoRte_Backup"
 
         If Not System.IO.Directory.Exists(dirname2) Then
             System.IO.Directory.CreateDirectory(dirname2)
         End If
 
-        ' As in writeFMGSini, the copy comes before the writer truncates the file.
-        FileCopy(filename, dirname2 & "\" & today & "_corte.txt")
+        ' As in writeFMGSini, the copy comes before the writer truncates the file. A corte.txt
+        ' that is not there yet (none was picked at start) has nothing to back up.
+        If My.Computer.FileSystem.FileExists(filename) Then FileCopy(filename, dirname2 & "\" & today & "_corte.txt")
 
         Dim objWriter As New System.IO.StreamWriter(filename)
 
@@ -931,12 +936,13 @@ Public Class Main_Window
 
     ''' <summary>
     ''' Assumes allCoRouteNames has one entry per list item, in the same order as the list. The
-    ''' match uses Contains, so empty combo text matches the first route.
+    ''' match uses Contains, so empty combo text matches the first route. The loop runs over the
+    ''' names, as the empty route of an unread corte.txt has none.
     ''' </summary>
     Private Sub jumpRoute()
 
         Dim jumpRouteName As String = jumpRoute_ComboBox.Text
-        For listcount = 0 To availibleRoutes_ListBox.Items.Count - 1 Step 1
+        For listcount = 0 To allCoRouteNames.Count - 1 Step 1
             If allCoRouteNames(listcount).Contains(jumpRouteName) Then
                 availibleRoutes_ListBox.SelectedIndex = listcount
                 showSelectedRoute()

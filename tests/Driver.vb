@@ -2,7 +2,7 @@
 ''' Writes FMGS.INI and corte.txt into the program's folder under My Documents (the test run's
 ''' temporary home), opens the real Main_Window on them, and answers the program's dialogs as a
 ''' user would: each message box with the next queued reply (OK once none is left), and the
-''' Open File dialog with OpenPath.
+''' Open File dialog with OpenPath (cancelled when there is none).
 ''' </summary>
 Public Class Driver
     Implements IDisposable
@@ -79,7 +79,7 @@ Public Class Driver
             Else
                 Dim fields As List(Of Control) = AllControls(dialog)
                 fields.OfType(Of ComboBox)().ElementAt(1).Text = OpenPath
-                fields.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+                fields.OfType(Of Button)().First(Function(b) b.Text = If(OpenPath Is Nothing, "Cancel", "Open")).PerformClick()
             End If
         Next
     End Sub

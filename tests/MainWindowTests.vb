@@ -79,6 +79,17 @@ Public Class MainWindowTests
             Assert.Equal({"ArptDep=EDDF " & Route1 & " ", Route2 & " "}, Routes(d.Window))
             Assert.Equal(other, d.Window.filename_Label.Text)
         End Using
+        Using d As New Driver(Ini0, Nothing)
+            Dim w = d.Window
+            Assert.Equal({""}, Routes(w))
+            d.Press(w.jumpRoute_ComboBox, Keys.Down)
+            w.CoRteName_TextBox.Text = "LOWWEDDF01"
+            w.ArptDep_TextBox.Text = "LOWW"
+            w.ArptArr_TextBox.Text = "EDDF"
+            w.routing_TextBox.Text = "SNU UL856 DKB"
+            d.Click(w.saveCoRte_Button, DialogResult.Yes)
+            Assert.Equal(CorteText(Route2), Driver.ReadFile("corte.txt"))
+        End Using
     End Sub
 
     <Fact>
@@ -154,6 +165,7 @@ Public Class MainWindowTests
             FillNewRoute(d)
             For Each nameAndError In {({"", "- CoRteName is empty!"}),
                                       ({"EDDFLOWW01", "- Company Route Name already in use!"}),
+                                      ({"eddfloww01", "- Company Route Name already in use!"}),
                                       ({"EDDF", "- Company Route Name must have 10 Characters."}),
                                       ({"EDDF LOW01", "- Company Route Name can not contain 'spaces'"}),
                                       ({"EDDFLOWWAB", "- Company Route Name must have 2 numbers at the end."})}
@@ -222,6 +234,9 @@ Public Class MainWindowTests
             w.routing_TextBox.Text = "SID SULUS UZ650 VEMUT DCT"
             d.Click(w.saveRoute_Button, DialogResult.Yes)
             Assert.Equal(Head & "Airway1=UZ650 Airway1FROM=SULUS Airway1TO=VEMUT", Routes(w)(0))
+            w.routing_TextBox.Text = "SULUS-UZ37-BUDEX-DCT"
+            d.Click(w.saveRoute_Button, DialogResult.Yes)
+            Assert.Equal(Head & "Airway1=UZ37 Airway1FROM=SULUS Airway1TO=BUDEX", Routes(w)(0))
         End Using
     End Sub
 
@@ -247,6 +262,10 @@ Public Class MainWindowTests
             Assert.Equal("EDDMLOWW01", w.CoRteName_TextBox.Text)
             Assert.Equal("SULUS UZ650 VEMUT", w.routing_TextBox.Text)
             Assert.False(w.CoRteName_TextBox.ReadOnly)
+            d.Click(w.newQuickRoute_Button)
+            w.routing_TextBox.Text = "eddf-loww"
+            Assert.StartsWith("Errors found!|- CoRteName is empty!", SaveMessage(d))
+            Assert.Equal(3, Routes(w).Length)
         End Using
     End Sub
 
