@@ -57,12 +57,12 @@ Partial Class Main_Window
         Me.saveRoute_Button = New System.Windows.Forms.Button()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ResetFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OpenFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SaveFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.QuitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OptionsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.FMSGiniToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FMGSiniToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SetFullroute0ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SetFullRoute1ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -386,22 +386,22 @@ Partial Class Main_Window
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem2, Me.ToolStripMenuItem1, Me.SaveFileToolStripMenuItem, Me.QuitToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ResetFileToolStripMenuItem, Me.OpenFileToolStripMenuItem, Me.SaveFileToolStripMenuItem, Me.QuitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
         Me.FileToolStripMenuItem.Text = "File"
         '
-        'ToolStripMenuItem2
+        'ResetFileToolStripMenuItem
         '
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(124, 22)
-        Me.ToolStripMenuItem2.Text = "Reset File"
+        Me.ResetFileToolStripMenuItem.Name = "ResetFileToolStripMenuItem"
+        Me.ResetFileToolStripMenuItem.Size = New System.Drawing.Size(124, 22)
+        Me.ResetFileToolStripMenuItem.Text = "Reset File"
         '
-        'ToolStripMenuItem1
+        'OpenFileToolStripMenuItem
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(124, 22)
-        Me.ToolStripMenuItem1.Text = "Open File"
+        Me.OpenFileToolStripMenuItem.Name = "OpenFileToolStripMenuItem"
+        Me.OpenFileToolStripMenuItem.Size = New System.Drawing.Size(124, 22)
+        Me.OpenFileToolStripMenuItem.Text = "Open File"
         '
         'SaveFileToolStripMenuItem
         '
@@ -417,17 +417,17 @@ Partial Class Main_Window
         '
         'OptionsToolStripMenuItem
         '
-        Me.OptionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FMSGiniToolStripMenuItem})
+        Me.OptionsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FMGSiniToolStripMenuItem})
         Me.OptionsToolStripMenuItem.Name = "OptionsToolStripMenuItem"
         Me.OptionsToolStripMenuItem.Size = New System.Drawing.Size(61, 20)
         Me.OptionsToolStripMenuItem.Text = "Options"
         '
-        'FMSGiniToolStripMenuItem
+        'FMGSiniToolStripMenuItem
         '
-        Me.FMSGiniToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SetFullroute0ToolStripMenuItem, Me.SetFullRoute1ToolStripMenuItem})
-        Me.FMSGiniToolStripMenuItem.Name = "FMSGiniToolStripMenuItem"
-        Me.FMSGiniToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
-        Me.FMSGiniToolStripMenuItem.Text = "FMGS.ini"
+        Me.FMGSiniToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SetFullroute0ToolStripMenuItem, Me.SetFullRoute1ToolStripMenuItem})
+        Me.FMGSiniToolStripMenuItem.Name = "FMGSiniToolStripMenuItem"
+        Me.FMGSiniToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
+        Me.FMGSiniToolStripMenuItem.Text = "FMGS.ini"
         '
         'SetFullroute0ToolStripMenuItem
         '
@@ -603,12 +603,12 @@ Partial Class Main_Window
     Friend WithEvents SaveFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents QuitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents version_Label As System.Windows.Forms.Label
     Friend WithEvents saveCoRte_Button As System.Windows.Forms.Button
     Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
     Friend WithEvents Attention_Label As System.Windows.Forms.Label
-    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResetFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents newQuickRoute_Button As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents jumpRoute_ComboBox As System.Windows.Forms.ComboBox
@@ -617,7 +617,7 @@ Partial Class Main_Window
     Friend WithEvents link3_Button As System.Windows.Forms.Button
     Friend WithEvents link1_Button As System.Windows.Forms.Button
     Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FMSGiniToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FMGSiniToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SetFullroute0ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SetFullRoute1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 

@@ -388,7 +388,7 @@ Public Class Main_Window
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles fullRoute_CheckBox.CheckedChanged
+    Private Sub fullRoute_CheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles fullRoute_CheckBox.CheckedChanged
 
         If fullRoute_CheckBox.Checked = False Then
             hideFullroute(True)
@@ -848,7 +848,7 @@ Public Class Main_Window
         CoRteChanged = False
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub ResetFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ResetFileToolStripMenuItem.Click
         resetCoRteDefault()
     End Sub
 
@@ -862,7 +862,7 @@ Public Class Main_Window
         saveFile()
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub OpenFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenFileToolStripMenuItem.Click
         OpenFile()
     End Sub
 
@@ -899,7 +899,7 @@ Public Class Main_Window
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles saveCoRte_Button.Click
+    Private Sub saveCoRte_Button_Click(sender As Object, e As EventArgs) Handles saveCoRte_Button.Click
         CoRteChanged = True
         saveRouteToListBox()
         saveFile()

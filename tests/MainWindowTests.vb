@@ -302,7 +302,7 @@ Public Class MainWindowTests
         Using d As New Driver(Ini1, Sample)
             Dim other As String = OtherCorte(CorteText(Route2))
             d.OpenPath = other
-            d.Click(d.Window.ToolStripMenuItem1)
+            d.Click(d.Window.OpenFileToolStripMenuItem)
             Assert.Equal({Route2 & " "}, Routes(d.Window))
             Assert.Equal(other, d.Window.filename_Label.Text)
             Assert.Equal("LOWWEDDF01", d.Window.CoRteName_TextBox.Text)
@@ -312,7 +312,7 @@ Public Class MainWindowTests
     <Fact>
     Sub ResetFile_LeavesTheDefaultRouteUnsaved()
         Using d As New Driver(Ini1, Sample)
-            d.Click(d.Window.ToolStripMenuItem2, DialogResult.Yes)
+            d.Click(d.Window.ResetFileToolStripMenuItem, DialogResult.Yes)
             Assert.Equal({"CoRteName=EDDFLOWW01 ArptDep=EDDF ArptArr=LOWW RwyDep=EDDF07C RwyArr=LOWW16 RwyArrFINAL=ILS16 SID=SULU8D STAR=VENE2W APPR_Trans=NER5L Airway1=UZ650 Airway1FROM=SULUS Airway1TO=VEMUT Airway2=UZ37 Airway2FROM=VEMUT Airway2TO=BUDEX Airway3=UZ205 Airway3FROM=BUDEX Airway3TO=VENEN"}, Routes(d.Window))
             Assert.Equal({"EDDFLOWW01"}, JumpNames(d.Window))
             Assert.Equal(Sample, Driver.ReadFile("corte.txt"))
