@@ -51,21 +51,18 @@ Public Class Main_Window
         ' Example: 2026-02-03 09:05:07 gives "20260203090507".
         Dim today As String = Format(Now, "yyyyMMddHHmmss")
 
-        Dim dirname2 As String = filepath & "CoRte_Backup"
+        Dim backupDirname As String = filepath & "CoRte_Backup"
 
-        If Not System.IO.Directory.Exists(dirname2) Then
-            System.IO.Directory.CreateDirectory(dirname2)
+        If Not System.IO.Directory.Exists(backupDirname) Then
+            System.IO.Directory.CreateDirectory(backupDirname)
         End If
 
         ' The backup must be taken before the StreamWriter below truncates the file.
-        FileCopy(filename_FMGSini, dirname2 & "\" & today & "_FMGS.ini")
+        FileCopy(filename_FMGSini, backupDirname & "\" & today & "_FMGS.ini")
 
         Dim objWriter As New System.IO.StreamWriter(filename_FMGSini)
 
-        Dim routeCount As Integer = 0
-        routeCount = FMGSini_List.Count
-
-        For counter As Integer = 0 To (routeCount - 1) Step 1
+        For counter As Integer = 0 To FMGSini_List.Count - 1 Step 1
             ' Only exact "FullRoute=0"/"FullRoute=1" lines are replaced. Every other line is
             ' written back unchanged.
             If FMGSini_List(counter) = "FullRoute=0" Or FMGSini_List(counter) = "FullRoute=1" Then
@@ -86,7 +83,6 @@ Public Class Main_Window
     Private Sub openFMGSini()
 
         Dim line As String
-        Dim lineCount As Integer = 0
         FMGSini_List.Clear()
 
         If Not My.Computer.FileSystem.FileExists(filename_FMGSini) Then
@@ -270,7 +266,7 @@ Public Class Main_Window
 
         Dim hasFullRoute As Boolean = False
         Dim lastWaypoint As String = ""
-        Dim routeCount As Integer
+        Dim airwayCounter As Integer
         CoRteName_TextBox.ReadOnly = False
         ArptDep_TextBox.ReadOnly = False
         ArptArr_TextBox.ReadOnly = False
@@ -286,48 +282,48 @@ Public Class Main_Window
             Else
                 Dim currentLine As String = routeList(counter)
 
-                Dim a() As String = Split(currentLine, "=") '1st split (split after "=")
+                Dim keyValue() As String = Split(currentLine, "=")
 
                 ' Route Name
                 If currentLine.Contains("CoRteName") Then
                     ' The Airway numbering restarts here, so CoRteName must come before any Airway
                     ' key.
-                    routeCount = 1
-                    CoRteName_TextBox.Text = a(1)
+                    airwayCounter = 1
+                    CoRteName_TextBox.Text = keyValue(1)
                 Else
-                    Select Case a(0)
+                    Select Case keyValue(0)
                         Case "ArptDep"
-                            ArptDep_TextBox.Text = a(1)
+                            ArptDep_TextBox.Text = keyValue(1)
                         Case "ArptArr"
-                            ArptArr_TextBox.Text = a(1)
+                            ArptArr_TextBox.Text = keyValue(1)
                         Case "RwyDep"
-                            RwyDep_TextBox.Text = a(1)
+                            RwyDep_TextBox.Text = keyValue(1)
                             hasFullRoute = True
                         Case "RwyArr"
-                            RwyArr_TextBox.Text = a(1)
+                            RwyArr_TextBox.Text = keyValue(1)
                         Case "RwyArrFINAL"
-                            RwyArrFINAL_TextBox.Text = a(1)
+                            RwyArrFINAL_TextBox.Text = keyValue(1)
                         Case "SID"
-                            SID_TextBox.Text = a(1)
+                            SID_TextBox.Text = keyValue(1)
                         Case "STAR"
-                            STAR_TextBox.Text = a(1)
+                            STAR_TextBox.Text = keyValue(1)
                         Case "APPR_Trans"
-                            APPRTrans_TextBox.Text = a(1)
+                            APPRTrans_TextBox.Text = keyValue(1)
                     End Select
 
-                    If a(0).Contains("Airway") Then
-                        Select Case a(0)
-                            Case "Airway" & routeCount
-                                lastWaypoint = a(1)
+                    If keyValue(0).Contains("Airway") Then
+                        Select Case keyValue(0)
+                            Case "Airway" & airwayCounter
+                                lastWaypoint = keyValue(1)
                             ' Only Airway1FROM starts the text. Every later FROM equals the
                             ' previous TO, which is already in the text.
-                            Case "Airway" & routeCount & "FROM"
-                                If routeCount = 1 Then
-                                    routing_TextBox.Text = a(1)
+                            Case "Airway" & airwayCounter & "FROM"
+                                If airwayCounter = 1 Then
+                                    routing_TextBox.Text = keyValue(1)
                                 End If
-                            Case "Airway" & routeCount & "TO"
-                                routing_TextBox.Text = routing_TextBox.Text & " " & lastWaypoint & " " & a(1)
-                                routeCount = routeCount + 1
+                            Case "Airway" & airwayCounter & "TO"
+                                routing_TextBox.Text = routing_TextBox.Text & " " & lastWaypoint & " " & keyValue(1)
+                                airwayCounter = airwayCounter + 1
                         End Select
                     End If
                 End If
@@ -411,7 +407,7 @@ Public Class Main_Window
         Dim routeSplit() As String = Nothing
         Dim routeSplit_Airway() As String
         Dim waypointsplit As String
-        Dim c As String
+        Dim airwaysplit As String
 
         If routing_TextBox.Text.Contains("-") Then
             waypointsplit = "-"
@@ -517,14 +513,13 @@ Public Class Main_Window
             routing_TextBox.BackColor = Color.Yellow
 
         Else
-            Dim a As String = routing_TextBox.Text
-            If a.Contains("-") Then
-                c = "-"
+            If routing_TextBox.Text.Contains("-") Then
+                airwaysplit = "-"
             Else
-                c = " "
+                airwaysplit = " "
             End If
 
-            routeSplit_Airway = Split(routing_TextBox.Text, c)
+            routeSplit_Airway = Split(routing_TextBox.Text, airwaysplit)
             ' The route needs waypoint, airway, waypoint, …: at least 3 tokens and an odd count.
             ' Example: 5 tokens make 2 airways.
             If routeSplit_Airway.Count < 3 Then
@@ -813,23 +808,21 @@ Public Class Main_Window
     Private Sub saveFile()
 
         Dim today As String = Format(Now, "yyyyMMddHHmmss")
-        Dim dirname2 As String = filepath & "CoRte_Backup"
+        Dim backupDirname As String = filepath & "CoRte_Backup"
 
-        If Not System.IO.Directory.Exists(dirname2) Then
-            System.IO.Directory.CreateDirectory(dirname2)
+        If Not System.IO.Directory.Exists(backupDirname) Then
+            System.IO.Directory.CreateDirectory(backupDirname)
         End If
 
         ' As in writeFMGSini, the copy comes before the writer truncates the file. A corte.txt
         ' that is not there yet (none was picked at start) has nothing to back up.
-        If My.Computer.FileSystem.FileExists(filename) Then FileCopy(filename, dirname2 & "\" & today & "_corte.txt")
+        If My.Computer.FileSystem.FileExists(filename) Then FileCopy(filename, backupDirname & "\" & today & "_corte.txt")
 
         Dim objWriter As New System.IO.StreamWriter(filename)
 
-        Dim routeCount As Integer = 0
         Dim route() As String
-        routeCount = availibleRoutes_ListBox.Items.Count
 
-        For listcount = 0 To (routeCount - 1) Step 1
+        For listcount = 0 To availibleRoutes_ListBox.Items.Count - 1 Step 1
             route = Split(availibleRoutes_ListBox.Items.Item(listcount), " ")
             For coRteCounter = 0 To route.Length - 1 Step 1
                 ' A route's header is written only when its first token is non-empty. Routes are
